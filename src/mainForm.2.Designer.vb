@@ -1,0 +1,59 @@
+Partial Public Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mDashboard As System.Windows.Forms.MenuItem
+    Friend WithEvents mMenu As System.Windows.Forms.MenuItem
+    Friend WithEvents mAbout As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents mLogin As System.Windows.Forms.MenuItem
+    Friend WithEvents mOptions As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents mExit As System.Windows.Forms.MenuItem
+    Friend WithEvents mTimelines As System.Windows.Forms.MenuItem
+    Friend WithEvents mTLPublic As System.Windows.Forms.MenuItem
+    Friend WithEvents mTLFollowing As System.Windows.Forms.MenuItem
+    Friend WithEvents mTLSeperator2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mTLInbox As System.Windows.Forms.MenuItem
+    Friend WithEvents mTLSent As System.Windows.Forms.MenuItem
+    Friend WithEvents mSeperator2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mPost As System.Windows.Forms.MenuItem
+    Friend WithEvents mRefresh As System.Windows.Forms.MenuItem
+    Friend WithEvents mSeperator1 As System.Windows.Forms.MenuItem
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents PanelItem01 As System.Windows.Forms.Panel
+    Friend WithEvents PanelBorder01 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb01 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelItem01 As System.Windows.Forms.Label
+    Friend WithEvents PanelItem02 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem02 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder02 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb02 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem03 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem03 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder03 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb03 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem04 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem04 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder04 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb04 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem06 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem06 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder06 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb06 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem05 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem05 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder05 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb05 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem07 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem07 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder07 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb07 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem10 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem10 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder10 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb10 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem09 As System.Windows.Forms.Panel
+    Friend WithEvents LabelItem09 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder09 As System.Windows.Forms.Panel
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class threadForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelItem15 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate15 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser15 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang15 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem15 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder15 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb15 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem14 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate14 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser14 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang14 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem14 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder14 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb14 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem13 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate13 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser13 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang13 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem13 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder13 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb13 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem12 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate12 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser12 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang12 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem12 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder12 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb12 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem11 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate11 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser11 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang11 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem11 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder11 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb11 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem10 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate10 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser10 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang10 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem10 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder10 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb10 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem09 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate09 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser09 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang09 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem09 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder09 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb09 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem08 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate08 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser08 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang08 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem08 As System.Windows.Forms.Label
+    Friend WithEvents PanelBorder08 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxThumb08 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelItem07 As System.Windows.Forms.Panel
+    Friend WithEvents LabelDate07 As System.Windows.Forms.Label
+    Friend WithEvents LabelUser07 As System.Windows.Forms.Label
+    Friend WithEvents LabelLang07 As System.Windows.Forms.Label
+    Friend WithEvents LabelItem07 As System.Windows.Forms.Label
+
+End Class
