@@ -113,7 +113,7 @@ Partial Public Class commonClass
         ' This must follow the existence check, because building the Bitmap from a missing file
         ' would throw. If the download fails, its exception propagates after all twenty entries
         ' have already been cleared and hidden.
-        Dim bmp As New Bitmap(mainForm.defaultThumbFile)
+        Dim bmp As New Bitmap(mainForm.defaultThumbFile.Replace("\", IO.Path.DirectorySeparatorChar))
         ' All twenty picture boxes hold the same Bitmap object in Tag, so disposing or changing it
         ' through one box affects every entry.
         mainForm.PictureBoxThumb01.Tag = bmp

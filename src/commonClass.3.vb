@@ -152,7 +152,7 @@ Partial Public Class commonClass
         End If
         ' This must come after the download because the constructor needs the file to exist, and
         ' it throws if the file cannot be read as an image. A new Bitmap is created on every call.
-        Dim m As Bitmap = New Bitmap(mainForm.defaultThumbFile)
+        Dim m As Bitmap = New Bitmap(mainForm.defaultThumbFile.Replace("\", IO.Path.DirectorySeparatorChar))
 
         ' All twenty tags refer to this single Bitmap instance, so disposing or changing it
         ' through one entry affects every entry.
@@ -326,7 +326,7 @@ Partial Public Class commonClass
             ' not reset and the body is not refreshed.
             commonClass.WebClient.DownloadFile("http://www.videothumbs.example/images/_racoonthumb.jpg", mainForm.defaultThumbFile)
         End If
-        Dim m As Bitmap = New Bitmap(mainForm.defaultThumbFile)
+        Dim m As Bitmap = New Bitmap(mainForm.defaultThumbFile.Replace("\", IO.Path.DirectorySeparatorChar))
 
         ' One shared Bitmap instance for all twenty entries, as in ClearThread.
         userProfileForm.PictureBoxThumb01.Tag = m

@@ -155,7 +155,7 @@ Partial Public Class commonClass
         End If
 
         ' Default thumb
-        Dim defaultThumb As Bitmap = New Bitmap(mainForm.defaultThumbFile)
+        Dim defaultThumb As Bitmap = New Bitmap(mainForm.defaultThumbFile.Replace("\", IO.Path.DirectorySeparatorChar))
 
         ' Set the thumbnails as the default
         bookmarkForm.PictureBoxThumb01.Tag = defaultThumb
@@ -232,7 +232,7 @@ Partial Public Class commonClass
             ' This loads only when the path has non-blank text and the file exists. A Nothing path
             ' throws at Trim, and And evaluates both sides, so File.Exists runs even for a blank
             ' path. Callers must handle a Nothing result.
-            ReturnBitmap = New Bitmap(filePath)
+            ReturnBitmap = New Bitmap(filePath.Replace("\", IO.Path.DirectorySeparatorChar))
         End If
 
         ' Give back what ever we found

@@ -496,7 +496,7 @@ Partial Public Class commonClass
         Dim appPath As String
         Dim objAsm As [Assembly] = Assembly.GetExecutingAssembly
         Dim objAsmName As AssemblyName = objAsm.GetName
-        appPath = Path.GetDirectoryName(objAsmName.CodeBase)
+        appPath = Path.GetDirectoryName(New Uri(objAsmName.CodeBase).LocalPath)
         Return appPath
     End Function
 
@@ -522,7 +522,7 @@ Partial Public Class commonClass
         Dim strFile As String = ""
         If (filePath.Trim.Length > 0) Then
             Dim pos2Chr, chrLength As Integer
-            pos2Chr = InStrRev(filePath, "\")
+            pos2Chr = InStrRev(filePath.Replace("/", "\"), "\")
             chrLength = Len(filePath) - pos2Chr
             strFile = Mid(filePath, pos2Chr + 1, chrLength)
         End If
@@ -671,7 +671,7 @@ Partial Public Class commonClass
         Dim regSettings As RegistryKey
         regSettings = regApolloKey.OpenSubKey(RegistryPath, True)
         If Not (regSettings Is Nothing) Then
-            Dim updateStr As String = regSettings.GetValue("autocheck").ToString.Trim
+            Dim updateStr As String = regSettings.GetValue("autoCheck").ToString.Trim
             If updateStr.Trim.Length > 0 Then
                 Try
                     Dim dornetoServices As com.dorneto.www.Service = Nothing

@@ -48,6 +48,12 @@ Partial Public Class mainForm
     Public defaultThumbFile As String = appThumbsPath & "\_thumb.jpg"
     Public defaultThumbProfileFile As String = appThumbsPath & "\_thumb-sq.jpg"
 
+    'language pack
+    Public baseVersion As String = ""
+    Public loadedLanguageBaseName As String = ""
+    Public loadedLanguageBaseCode As String = ""
+    Public loadedLanguageBaseVersion As String = ""
+
 #End Region
 
     Public Sub New()

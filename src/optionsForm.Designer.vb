@@ -38,11 +38,16 @@ Partial Class optionsForm
         Me.LabelStart = New System.Windows.Forms.Label
         Me.LabelGlobal = New System.Windows.Forms.Label
         Me.CheckBoxTwitter = New System.Windows.Forms.CheckBox
+        Me.TabPageLanguages = New System.Windows.Forms.TabPage
+        Me.LabelLanguages = New System.Windows.Forms.Label
+        Me.ButtonFind = New System.Windows.Forms.Button
+        Me.ButtonInstall = New System.Windows.Forms.Button
         Me.StatusBarPanel.SuspendLayout()
         Me.mainPanel.SuspendLayout()
         Me.TabControlMain.SuspendLayout()
         Me.TabPageTimeline.SuspendLayout()
         Me.TabPageMisc.SuspendLayout()
+        Me.TabPageLanguages.SuspendLayout()
         Me.SuspendLayout()
         '
         'mainMenu
@@ -101,6 +106,7 @@ Partial Class optionsForm
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControlMain.Controls.Add(Me.TabPageTimeline)
         Me.TabControlMain.Controls.Add(Me.TabPageMisc)
+        Me.TabControlMain.Controls.Add(Me.TabPageLanguages)
         Me.TabControlMain.Dock = System.Windows.Forms.DockStyle.None
         Me.TabControlMain.Location = New System.Drawing.Point(0, 0)
         Me.TabControlMain.Name = "TabControlMain"
@@ -238,6 +244,49 @@ Partial Class optionsForm
         Me.CheckBoxTwitter.TabIndex = 17
         Me.CheckBoxTwitter.Text = "always update twitter"
         '
+        'TabPageLanguages
+        '
+        Me.TabPageLanguages.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(55, Byte), Integer))
+        Me.TabPageLanguages.Controls.Add(Me.ButtonInstall)
+        Me.TabPageLanguages.Controls.Add(Me.ButtonFind)
+        Me.TabPageLanguages.Controls.Add(Me.LabelLanguages)
+        Me.TabPageLanguages.Location = New System.Drawing.Point(0, 0)
+        Me.TabPageLanguages.Name = "TabPageLanguages"
+        Me.TabPageLanguages.Size = New System.Drawing.Size(232, 242)
+        Me.TabPageLanguages.Text = "Languages"
+        '
+        'LabelLanguages
+        '
+        Me.LabelLanguages.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LabelLanguages.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(55, Byte), Integer))
+        Me.LabelLanguages.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.LabelLanguages.ForeColor = System.Drawing.Color.White
+        Me.LabelLanguages.Location = New System.Drawing.Point(8, 23)
+        Me.LabelLanguages.Name = "LabelLanguages"
+        Me.LabelLanguages.Size = New System.Drawing.Size(216, 22)
+        Me.LabelLanguages.Text = "Languages"
+        '
+        'ButtonFind
+        '
+        Me.ButtonFind.BackColor = System.Drawing.Color.Black
+        Me.ButtonFind.ForeColor = System.Drawing.Color.White
+        Me.ButtonFind.Location = New System.Drawing.Point(9, 48)
+        Me.ButtonFind.Name = "ButtonFind"
+        Me.ButtonFind.Size = New System.Drawing.Size(89, 23)
+        Me.ButtonFind.TabIndex = 28
+        Me.ButtonFind.Text = "find"
+        '
+        'ButtonInstall
+        '
+        Me.ButtonInstall.BackColor = System.Drawing.Color.Green
+        Me.ButtonInstall.ForeColor = System.Drawing.Color.White
+        Me.ButtonInstall.Location = New System.Drawing.Point(143, 48)
+        Me.ButtonInstall.Name = "ButtonInstall"
+        Me.ButtonInstall.Size = New System.Drawing.Size(89, 23)
+        Me.ButtonInstall.TabIndex = 29
+        Me.ButtonInstall.Text = "install"
+        '
         'optionsForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
@@ -256,6 +305,7 @@ Partial Class optionsForm
         Me.TabControlMain.ResumeLayout(False)
         Me.TabPageTimeline.ResumeLayout(False)
         Me.TabPageMisc.ResumeLayout(False)
+        Me.TabPageLanguages.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
@@ -278,4 +328,8 @@ Partial Class optionsForm
     Friend WithEvents buttonCheckVersion As System.Windows.Forms.Button
     Friend WithEvents cboxCheckVersion As System.Windows.Forms.CheckBox
     Friend WithEvents LabelStart As System.Windows.Forms.Label
+    Friend WithEvents TabPageLanguages As System.Windows.Forms.TabPage
+    Friend WithEvents LabelLanguages As System.Windows.Forms.Label
+    Friend WithEvents ButtonFind As System.Windows.Forms.Button
+    Friend WithEvents ButtonInstall As System.Windows.Forms.Button
 End Class

@@ -26,7 +26,7 @@ Partial Class userSearchForm
         Me.mainPanel = New System.Windows.Forms.Panel()
         Me.ButtonFind = New System.Windows.Forms.Button()
         Me.ButtonProfile = New System.Windows.Forms.Button()
-        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label3charInfo = New System.Windows.Forms.Label()
         Me.ListBoxResults = New System.Windows.Forms.ListBox()
         Me.LabelSearch = New System.Windows.Forms.Label()
         Me.TextboxSearch = New System.Windows.Forms.TextBox()
@@ -56,7 +56,7 @@ Partial Class userSearchForm
         Me.mainPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(55, Byte), Integer))
         Me.mainPanel.Controls.Add(Me.ButtonFind)
         Me.mainPanel.Controls.Add(Me.ButtonProfile)
-        Me.mainPanel.Controls.Add(Me.Label1)
+        Me.mainPanel.Controls.Add(Me.Label3charInfo)
         Me.mainPanel.Controls.Add(Me.ListBoxResults)
         Me.mainPanel.Controls.Add(Me.LabelSearch)
         Me.mainPanel.Controls.Add(Me.TextboxSearch)
@@ -86,17 +86,17 @@ Partial Class userSearchForm
         Me.ButtonProfile.TabIndex = 14
         Me.ButtonProfile.Text = "view"
         '
-        'Label1
+        'Label3charInfo
         '
-        Me.Label1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.Label3charInfo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Label1.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
-        Me.Label1.ForeColor = System.Drawing.Color.White
-        Me.Label1.Location = New System.Drawing.Point(7, 57)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(227, 10)
-        Me.Label1.Text = "(3 character minimum to search) no spaces"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Label3charInfo.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
+        Me.Label3charInfo.ForeColor = System.Drawing.Color.White
+        Me.Label3charInfo.Location = New System.Drawing.Point(7, 57)
+        Me.Label3charInfo.Name = "Label3charInfo"
+        Me.Label3charInfo.Size = New System.Drawing.Size(227, 10)
+        Me.Label3charInfo.Text = "(3 character minimum to search) no spaces"
+        Me.Label3charInfo.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'ListBoxResults
         '
@@ -178,7 +178,7 @@ Partial Class userSearchForm
     Friend WithEvents StatusBarPanel As System.Windows.Forms.Panel
     Friend WithEvents StatusBarLabel As System.Windows.Forms.Label
     Friend WithEvents mReturn As System.Windows.Forms.MenuItem
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3charInfo As System.Windows.Forms.Label
     Friend WithEvents ButtonProfile As System.Windows.Forms.Button
     Friend WithEvents ButtonFind As System.Windows.Forms.Button
     Friend WithEvents mReset As System.Windows.Forms.MenuItem

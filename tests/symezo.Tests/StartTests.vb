@@ -1,0 +1,13 @@
+Public Class StartTests
+    <Fact>
+    Public Sub StartMakesFoldersAndFetchesTheDefaultThumbnail()
+        Dim form As mainForm = Site.LoadedMainForm()
+        Assert.Equal("mValrovik (alpha)", form.Text)
+        Assert.True(Directory.Exists(form.appThumbsPath))
+        Assert.True(Directory.Exists(form.appCachePath))
+        Assert.True(Directory.Exists(form.appBookmarksPath))
+        Assert.True(File.Exists(form.defaultThumbFile))
+        Assert.True(form.PictureBoxLogo.Visible)
+        Assert.Equal(form.defaultTimeline = "public", form.mTLPublic.Checked)
+    End Sub
+End Class
