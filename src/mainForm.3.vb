@@ -444,6 +444,7 @@ Partial Public Class mainForm
 
     Public Sub RefreshTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
         If autoRefresh Then
+            mRefresh_Click(sender, System.EventArgs.Empty)
         End If
     End Sub
 

@@ -27,3 +27,15 @@ Public Module Site
         Return form
     End Function
 End Module
+
+Public Module Slots
+    ''' <summary>The texts of the named label in the visible slots of a list form, in order.</summary>
+    Public Function Shown(ByVal form As Windows.Forms.Form, ByVal label As String) As List(Of String)
+        Dim texts As New List(Of String)
+        For slot As Integer = 1 To 20
+            Dim panel = form.Controls.Find("PanelItem" & slot.ToString("00"), True)
+            If panel.Length > 0 AndAlso panel(0).Visible Then texts.Add(form.Controls.Find(label & slot.ToString("00"), True)(0).Text)
+        Next
+        Return texts
+    End Function
+End Module
