@@ -9,11 +9,11 @@ Partial Public Class commonClass
     Public Shared Function GetBookmarks(ByVal offset As Integer) As Integer
 
         Dim totalThreads As Integer = 0
-        ' An offset below 1 is raised to 1, so counting starts from the first file in sorted
-        ' order.
-        If offset < 1 Then offset = 1
-        Dim currentThread As Integer = offset
-        Dim maxThreads As Integer = offset + 20
+        ' The offset is the number of files before this page, so counting starts from the file
+        ' after it in sorted order; a negative offset counts from the first file.
+        If offset < 0 Then offset = 0
+        Dim currentThread As Integer = offset + 1
+        Dim maxThreads As Integer = currentThread + 20
 
         bookmarkForm.StatusBarPanel.Visible = True
         bookmarkForm.StatusBarLabel.Text = "clearing thread..."

@@ -231,7 +231,7 @@ Partial Public Class userProfileForm
         StatusBarLabel.Text = "opening thread..."
         StatusBarPanel.Visible = True
         Me.Update()
-
+        threadForm.ShowDialog()
         StatusBarPanel.Visible = False
         StatusBarLabel.Text = ""
         Me.Update()

@@ -327,7 +327,6 @@ Partial Class userProfileForm
         '
         Me.ButtonThread.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.ButtonThread.BackColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.ButtonThread.Enabled = False
         Me.ButtonThread.ForeColor = System.Drawing.Color.White
         Me.ButtonThread.Location = New System.Drawing.Point(67, 21)
         Me.ButtonThread.Name = "ButtonThread"

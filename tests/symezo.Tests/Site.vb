@@ -38,4 +38,33 @@ Public Module Slots
         Next
         Return texts
     End Function
+
+    ''' <summary>The number ("01" to "20") of the slot that lists the video.</summary>
+    Public Function Holding(ByVal form As Windows.Forms.Form, ByVal videoId As String) As String
+        For slot As Integer = 1 To 20
+            If Equals(form.Controls.Find("PictureBoxThumb" & slot.ToString("00"), True)(0).Tag, videoId) Then Return slot.ToString("00")
+        Next
+        Return Nothing
+    End Function
+End Module
+
+Public Module Gestures
+    ''' <summary>Double-clicks a control as the user would.</summary>
+    Public Sub DoubleClick(ByVal target As Windows.Forms.Control)
+        GetType(Windows.Forms.Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs the action, which opens the dialog modally; the dialog is inspected once it
+    ''' shows, then closed. Returns what inspect found, or Nothing when the dialog never showed.</summary>
+    Public Function WhenShown(Of T)(ByVal dialog As Windows.Forms.Form, ByVal action As Action, ByVal inspect As Func(Of T)) As T
+        Dim found As T = Nothing
+        Dim handler As EventHandler = Sub(s, e)
+                                          found = inspect()
+                                          dialog.Close()
+                                      End Sub
+        AddHandler dialog.Shown, handler
+        action()
+        RemoveHandler dialog.Shown, handler
+        Return found
+    End Function
 End Module

@@ -1,6 +1,7 @@
 Public Class StartTests
     <Fact>
     Public Sub StartMakesFoldersAndFetchesTheDefaultThumbnail()
+        Global.symezo.My.MyProject.Forms.mainForm = Nothing
         Dim form As mainForm = Site.LoadedMainForm()
         Assert.Equal("mValrovik (alpha)", form.Text)
         Assert.True(Directory.Exists(form.appThumbsPath))
