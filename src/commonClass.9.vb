@@ -574,6 +574,20 @@ Partial Public Class commonClass
     End Function
 
 
+    ''' <summary>
+    ''' Start info that opens the target, a link or a file, with the desktop's opener: shell execute
+    ''' on Windows; under Mono, whose shell execute does not reach xdg-open, xdg-open itself.
+    ''' </summary>
+    Public Shared Function OpenerStartInfo(ByVal target As String) As ProcessStartInfo
+        Dim startInfo As New ProcessStartInfo(target)
+        startInfo.UseShellExecute = True
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            startInfo = New ProcessStartInfo("xdg-open", """" & target & """")
+            startInfo.UseShellExecute = False
+        End If
+        Return startInfo
+    End Function
+
     Public Shared Function launchURL(ByVal url As String) As Boolean
 
         Dim param As String = url
@@ -583,17 +597,16 @@ Partial Public Class commonClass
             ' Relative or malformed text throws here and is caught, so the function returns
             ' False.
             Dim target As New Uri(param.Trim)
-            ' Only http and https are passed on; any other scheme returns False.
-            If target.Scheme <> Uri.UriSchemeHttp AndAlso target.Scheme <> Uri.UriSchemeHttps Then
+            ' An existing local file, such as the downloaded video, is passed on by its path on this
+            ' system; otherwise only http and https are passed on, and any other scheme returns False.
+            If target.IsFile AndAlso IO.File.Exists(target.LocalPath) Then
+                param = target.LocalPath
+            ElseIf target.Scheme <> Uri.UriSchemeHttp AndAlso target.Scheme <> Uri.UriSchemeHttps Then
                 Return False
             End If
 
-            Dim processInfo As New ProcessStartInfo
-            processInfo.FileName = param
-
-            ' Shell execute opens the address with the handler the system has registered for
-            ' it.
-            processInfo.UseShellExecute = True
+            ' The opener is the handler the system has registered for the address or file.
+            Dim processInfo As ProcessStartInfo = OpenerStartInfo(param)
 
             Dim Process As Process = Process.Start(processInfo)
 

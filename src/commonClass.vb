@@ -683,9 +683,7 @@ Partial Public Class commonClass
                             If MsgBox("Download the new client?", MsgBoxStyle.YesNo, "Client Update") = MsgBoxResult.Yes Then
                                 MsgBox("Please exit before updating.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Downloading update...")
                                 Try
-                                    Dim startinfoClient As New ProcessStartInfo
-                                    startinfoClient.FileName = updateUri.AbsoluteUri
-                                    startinfoClient.UseShellExecute = True
+                                    Dim startinfoClient As ProcessStartInfo = OpenerStartInfo(updateUri.AbsoluteUri)
                                     Dim procClient As Process = Process.Start(startinfoClient)
                                     optionsForm.Close()
                                     mainForm.Close()

@@ -390,6 +390,9 @@ Public Class valrovikClass
 
                 requestStream.Write(itemFooterBytes, 0, itemFooterBytes.Length)
                 requestStream.Close()
+                ' The answer is read and closed, so its connection is free for the next request; a
+                ' refused upload throws here and ends in the Catch.
+                request.GetResponse().Close()
 
 
                 result = "assuming upload completed"

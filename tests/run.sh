@@ -16,9 +16,9 @@ if [ -z "${DISPLAY:-}" ]; then
 fi
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe)
 results=$(mktemp)
-# A fresh HOME gives the tests their own (Mono) registry.
+# A fresh HOME gives the tests their own (Mono) registry; the opener stand-in logs to its own file.
 status=0
-HOME=$(mktemp -d) MONO_IOMAP=all mono "$runner" tests/symezo.Tests/bin/Debug/net48/symezo.Tests.dll -xml "$results" || status=$?
+HOME=$(mktemp -d) MONO_IOMAP=all timeout 1200 env PATH="$PWD/stubs/opener:$PATH" SYMEZO_OPENER_LOG=$(mktemp) mono "$runner" tests/symezo.Tests/bin/Debug/net48/symezo.Tests.dll -xml "$results" || status=$?
 total=$(grep -o '<assembly [^>]*' "$results" | grep -o ' passed="[0-9]*"\| failed="[0-9]*"' | tr -dc '0-9 ' | xargs)
 set -- $total
 echo "${1:-0} passed, ${2:-0} failed"

@@ -135,6 +135,8 @@ Public Class SiteServer
             Else
                 SendXml(context, <records><%= found.Skip(offset).Take(PageSize).Select(Function(v) <record><%= VideoFields(v) %></record>) %></records>)
             End If
+        ElseIf host = "m.valrovik.com" AndAlso parts(0) = "upload" AndAlso request.HttpMethod = "POST" Then
+            context.Response.StatusCode = If(Upload(request), 200, 403)
         ElseIf host = "v.valrovik.com" AndAlso parts(0) = "mp4" AndAlso FindVideo(last.Replace(".mp4", "")) IsNot Nothing Then
             Send(context, "video/mp4", FindVideo(last.Replace(".mp4", "")).Bytes)
         ElseIf last.EndsWith(".jpg") Then
@@ -143,6 +145,45 @@ Public Class SiteServer
             context.Response.StatusCode = 404
         End If
     End Sub
+
+    ''' <summary>A multipart upload (username, password hash, title, replyof, language, file
+    ''' inputfile) from a known user becomes a new video; a title "@name ..." sends it privately
+    ''' to that user.</summary>
+    Private Function Upload(ByVal request As HttpListenerRequest) As Boolean
+        Dim fields As Dictionary(Of String, Byte()) = MultipartFields(request)
+        Dim text As Func(Of String, String) = Function(name) If(fields.ContainsKey(name), Encoding.UTF8.GetString(fields(name)).Trim(), "")
+        Dim user As SiteUser = FindUser(text("username").ToLower())
+        If user Is Nothing OrElse PasswordHash(user.Name, user.Password) <> text("password") OrElse Not fields.ContainsKey("inputfile") Then Return False
+        Dim title As String = text("title")
+        Dim toUser As String = ""
+        If title.StartsWith("@") Then
+            Dim addressee As SiteUser = FindUser(title.Substring(1).Split(" "c)(0).ToLower())
+            If addressee IsNot Nothing Then toUser = addressee.Name
+        End If
+        AddVideo("v" & (Videos.Count + 1).ToString("000"), user.Name, title, text("language"), text("replyof"), toUser, DateTime.UtcNow, fields("inputfile"))
+        Return True
+    End Function
+
+    ''' <summary>The parts of a multipart/form-data body by name, their content as bytes.</summary>
+    Private Shared Function MultipartFields(ByVal request As HttpListenerRequest) As Dictionary(Of String, Byte())
+        Dim fields As New Dictionary(Of String, Byte())
+        Dim latin1 As Encoding = Encoding.GetEncoding("iso-8859-1")
+        Dim body As String
+        Using reader As New StreamReader(request.InputStream, latin1)
+            body = reader.ReadToEnd()
+        End Using
+        Dim boundary As String = request.ContentType.Substring(request.ContentType.IndexOf("boundary=") + 9)
+        For Each part As String In body.Split({"--" & boundary}, StringSplitOptions.None)
+            Dim headerEnd As Integer = part.IndexOf(vbCrLf & vbCrLf)
+            Dim nameAt As Integer = part.IndexOf("name=""")
+            If headerEnd < 0 OrElse nameAt < 0 OrElse nameAt > headerEnd Then Continue For
+            Dim name As String = part.Substring(nameAt + 6, part.IndexOf(""""c, nameAt + 6) - nameAt - 6)
+            Dim content As String = part.Substring(headerEnd + 4)
+            If content.EndsWith(vbCrLf) Then content = content.Substring(0, content.Length - 2)
+            fields(name) = latin1.GetBytes(content)
+        Next
+        Return fields
+    End Function
 
     Private Function Login(ByVal username As String, ByVal hash As String) As String
         Dim user As SiteUser = FindUser(If(username, "").ToLower())

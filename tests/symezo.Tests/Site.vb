@@ -7,16 +7,27 @@ Imports System.Net
 Public Module Site
     Private server As SiteStub.SiteServer
 
+    Private serverPort As Integer
+
+    ''' <summary>Points the program at the shared stand-in, started once with its seed data.</summary>
     Public Sub EnsureStarted()
-        If server IsNot Nothing Then Return
+        If server Is Nothing Then server = StartFresh()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & serverPort & "/")
+    End Sub
+
+    ''' <summary>Starts a stand-in of its own, for a test that changes the site, and points the
+    ''' program at it until the next EnsureStarted.</summary>
+    Public Function StartFresh() As SiteStub.SiteServer
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        server = New SiteStub.SiteServer(port)
-        server.Start()
+        Dim fresh As New SiteStub.SiteServer(port)
+        fresh.Start()
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port & "/")
-    End Sub
+        If server Is Nothing Then serverPort = port
+        Return fresh
+    End Function
 
     ''' <summary>The program's main form as its own code sees it, loaded as at the start.</summary>
     Public Function LoadedMainForm() As mainForm

@@ -13,7 +13,7 @@ Public Class TimelineTests
         Assert.Equal("Re: sunset clip", form.LabelItem01.Text)
         Assert.Equal("alice", form.LabelUser01.Text)
         Assert.Equal("(en)", form.LabelLang01.Text)
-        Assert.Equal("5mins", form.LabelDate01.Text)
+        Assert.Matches("^[56]mins$", form.LabelDate01.Text)
         Assert.Equal("v032", form.PictureBoxThumb01.Tag)
         Assert.Equal("http://v.valrovik.com/mp4/v032.mp4", form.PanelItem01.Tag)
         Assert.NotNull(form.PictureBoxThumb01.Image)

@@ -1,0 +1,96 @@
+Public Class VideoTests
+    Private ReadOnly form As mainForm = Site.LoadedMainForm()
+    Private ReadOnly forms As Object = Global.symezo.My.MyProject.Forms
+
+    Public Sub New()
+        form.loginUsername = "bob" : form.loginPassword = "bob-pass" : form.timelineFilter = ""
+        form.mTLPublic.PerformClick()
+        forms.threadForm = Nothing : forms.postForm = Nothing
+    End Sub
+
+    Private Function Served(ByVal videoId As String) As String
+        Dim copy As String = Path.GetTempFileName()
+        commonClass.WebClient.DownloadFile("http://v.valrovik.com/mp4/" & videoId & ".mp4", copy)
+        Return File.ReadAllText(copy)
+    End Function
+
+    <Fact>
+    Public Sub PlayHandsTheDownloadedFileToTheOpener()
+        Gestures.DoubleClick(form.Controls.Find("PictureBoxThumb" & Slots.Holding(form, "v026"), True)(0))
+        form.ButtonPlay.PerformClick()
+        Dim played As String = Path.Combine(form.appCachePath.Replace("\", "/"), "playfile.mp4")
+        Assert.Equal("stand-in video v026", File.ReadAllText(played))
+        Assert.Contains("open " & played & " (file, 19 bytes)", File.ReadAllLines(Environment.GetEnvironmentVariable("SYMEZO_OPENER_LOG")))
+        Assert.False(commonClass.launchURL("ftp://v.valrovik.com/mp4/v026.mp4"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheVideoToTheChosenFile()
+        Gestures.DoubleClick(form.Controls.Find("PictureBoxThumb" & Slots.Holding(form, "v025"), True)(0))
+        form.SaveFileDialog.InitialDirectory = Path.GetTempPath()
+        Dim target As String = Path.Combine(Path.GetTempPath(), "v025.mp4")
+        If File.Exists(target) Then File.Delete(target)
+        Dim accept As New Windows.Forms.Timer With {.Interval = 300}
+        AddHandler accept.Tick, Sub()
+                                    accept.Stop()
+                                    GetType(Windows.Forms.FileDialog).GetMethod("OnClickOpenSaveButton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.SaveFileDialog, {Nothing, EventArgs.Empty})
+                                End Sub
+        accept.Start()
+        form.ButtonDownload.PerformClick()
+        Assert.Equal("stand-in video v025", File.ReadAllText(target))
+    End Sub
+
+    Private Function Upload(ByVal title As String, ByVal replyTo As String, ByVal bytes As String) As String
+        Dim post As postForm = forms.postForm
+        post.Show()
+        Dim video As String = Path.GetTempFileName()
+        File.WriteAllText(video, bytes)
+        post.TextBoxTitle.Text = title
+        post.TextboxFile.Text = video
+        post.replyID = replyTo
+        post.ButtonUpload.PerformClick()
+        Return post.StatusBarLabel.Text
+    End Function
+
+    <Fact>
+    Public Sub UploadsReachTheTimelinesTheThreadAndTheInbox()
+        Site.StartFresh()
+        forms.postForm.fromMain = True
+        Assert.Equal("upload complete", Upload("hello from the test", "", "new video one"))
+        Assert.Equal("hello from the test", form.LabelItem01.Text)
+        Assert.Equal("bob", form.LabelUser01.Text)
+        Assert.Equal("new video one" & vbCrLf, Served(form.PictureBoxThumb01.Tag))
+
+        Dim thread As threadForm = forms.threadForm
+        thread.threadID = "v001"
+        thread.Show()
+        forms.postForm.fromThread = True
+        Assert.Equal("upload complete", Upload("Re: morning walk", "v001", "a reply"))
+        Assert.Equal("Re: morning walk", Slots.Shown(thread, "LabelItem").Last())
+        Assert.Equal("bob", Slots.Shown(thread, "LabelUser").Last())
+
+        Assert.Equal("upload complete", Upload("@carol just for you", "", "a private one"))
+        form.loginUsername = "carol" : form.loginPassword = "carol-pass"
+        form.mTLInbox.PerformClick()
+        Assert.Equal("@carol just for you", form.LabelItem01.Text)
+        form.mTLPublic.PerformClick()
+        Assert.DoesNotContain("@carol just for you", Slots.Shown(form, "LabelItem"))
+        form.loginPassword = "wrong"
+        Assert.Equal("upload failed", Upload("not mine", "", "x"))
+    End Sub
+
+    <Fact>
+    Public Sub UploadNamesWhatIsMissing()
+        Dim post As postForm = forms.postForm
+        post.Show()
+        post.TextBoxTitle.Text = "" : post.TextboxFile.Text = "" : post.ButtonUpload.PerformClick()
+        Assert.Equal("file and title required", post.StatusBarLabel.Text)
+        post.TextBoxTitle.Text = "a title" : post.ButtonUpload.PerformClick()
+        Assert.Equal("file required", post.StatusBarLabel.Text)
+        post.TextBoxTitle.Text = "" : post.TextboxFile.Text = "/tmp/x.mp4" : post.ButtonUpload.PerformClick()
+        Assert.Equal("title required", post.StatusBarLabel.Text)
+        post.TextboxFile.Text = "" : post.ButtonPreview.PerformClick()
+        Assert.Equal("file required", post.StatusBarLabel.Text)
+        post.Close()
+    End Sub
+End Class
