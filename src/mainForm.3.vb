@@ -27,6 +27,7 @@ Partial Public Class mainForm
         If Not IO.Directory.Exists(appBookmarksPath) Then
             IO.Directory.CreateDirectory(appBookmarksPath)
         End If
+        ApplyLanguagePack()
         ' While firstLoad is True the timeline menu handlers below only set their check marks and
         ' skip the fetch. So this load shows the chosen timeline as checked but downloads nothing;
         ' the list stays hidden behind the logo until a refresh runs.
@@ -171,6 +172,19 @@ Partial Public Class mainForm
             screenPortrait = False
         Else
             screenPortrait = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Loads the language pack base.lng beside the exe, when there is one, and applies its texts to
+    ''' every form.
+    ''' </summary>
+    Public Sub ApplyLanguagePack()
+        Dim languagePack As String = appPath & "\base.lng"
+        If IO.File.Exists(languagePack) Then
+            languageClass.LoadBaseVars(languagePack)
+            languageClass.SetLoadedBaseVars(languagePack)
+            languageClass.MapLanguage("all")
         End If
     End Sub
 

@@ -130,7 +130,6 @@ Partial Class optionsForm
         '
         Me.CheckBoxRefresh.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckBoxRefresh.Enabled = False
         Me.CheckBoxRefresh.ForeColor = System.Drawing.Color.White
         Me.CheckBoxRefresh.Location = New System.Drawing.Point(10, 102)
         Me.CheckBoxRefresh.Name = "CheckBoxRefresh"

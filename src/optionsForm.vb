@@ -208,6 +208,37 @@ Public Class optionsForm
 
     End Sub
 
+    ''' <summary>The language pack picked with find; install makes it the program's base.lng.</summary>
+    Private languagePackFile As String = ""
+
+    Private Sub ButtonFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFind.Click
+        Dim picker As New OpenFileDialog()
+        picker.Filter = "language packs|*.lng"
+        If picker.ShowDialog() = DialogResult.OK Then
+            languagePackFile = picker.FileName
+            StatusBarLabel.Text = IO.Path.GetFileName(languagePackFile)
+            StatusBarPanel.Visible = True
+        End If
+    End Sub
+
+    Private Sub ButtonInstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonInstall.Click
+        StatusBarPanel.Visible = True
+        If Not IO.File.Exists(languagePackFile) Then
+            StatusBarLabel.Text = languageClass.lp_optionsFormStatusCouldNotLocateLanguagePack
+        Else
+            StatusBarLabel.Text = languageClass.lp_optionsFormStatusInstallingLanguagePack
+            Me.Update()
+            Try
+                IO.File.Copy(languagePackFile, mainForm.appPath & "\base.lng", True)
+                mainForm.ApplyLanguagePack()
+                StatusBarLabel.Text = languageClass.lp_optionsFormStatusInstallationComplete
+            Catch ex As Exception
+                StatusBarLabel.Text = languageClass.lp_optionsFormStatusInstallationFailed
+            End Try
+        End If
+        StatusTimer.Enabled = True
+    End Sub
+
     Private Sub optionsForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         ' Any working area wider than 240 pixels counts as landscape; for example, 320 gives False

@@ -17,6 +17,12 @@ Public Class SiteServer
         Public Bytes As Byte()
     End Class
 
+    Public Class SiteRelease
+        Public Platform, Url As String
+        Public Version As Version
+    End Class
+
+    Public ReadOnly Releases As New List(Of SiteRelease)
     Public ReadOnly Users As New List(Of SiteUser)
     Public ReadOnly Videos As New List(Of SiteVideo)
     Private ReadOnly sessions As New Dictionary(Of String, String)
@@ -41,6 +47,9 @@ Public Class SiteServer
                 .LastName = u.@<last-name>, .Location = u.@location, .Description = u.@description}
             user.Follows.AddRange(u.<follows>.Select(Function(f) f.Value))
             Users.Add(user)
+        Next
+        For Each r As XElement In site.<release>
+            Releases.Add(New SiteRelease With {.Platform = r.@platform, .Version = New Version(r.@version), .Url = r.@url})
         Next
         For Each v As XElement In site.<video>
             AddVideo(v.@id, v.@user, v.@title, v.@language, v.@replyof, v.@to, DateTime.UtcNow.AddMinutes(-CInt(v.@age)),
@@ -135,6 +144,8 @@ Public Class SiteServer
             Else
                 SendXml(context, <records><%= found.Skip(offset).Take(PageSize).Select(Function(v) <record><%= VideoFields(v) %></record>) %></records>)
             End If
+        ElseIf host = "www.dorneto.com" AndAlso parts(0) = "upload.asmx" AndAlso request.HttpMethod = "POST" Then
+            SendXml(context, CheckVersion(request), "text/xml")
         ElseIf host = "m.valrovik.com" AndAlso parts(0) = "upload" AndAlso request.HttpMethod = "POST" Then
             context.Response.StatusCode = If(Upload(request), 200, 403)
         ElseIf host = "v.valrovik.com" AndAlso parts(0) = "mp4" AndAlso FindVideo(last.Replace(".mp4", "")) IsNot Nothing Then
@@ -183,6 +194,25 @@ Public Class SiteServer
             fields(name) = latin1.GetBytes(content)
         Next
         Return fields
+    End Function
+
+    ''' <summary>SOAP CheckVersion(platform, clientVersion): the download link of the latest release
+    ''' for the platform when it is newer than the client's version, else an empty string.</summary>
+    Private Function CheckVersion(ByVal request As HttpListenerRequest) As XElement
+        Dim ns As XNamespace = "http://www.dorneto.com/"
+        Dim asked As XElement = XElement.Load(request.InputStream)
+        Dim platform As String = asked.Descendants(ns + "platform").First().Value
+        Dim clientVersion As New Version(asked.Descendants(ns + "clientVersion").First().Value)
+        Dim release As SiteRelease = Releases.FirstOrDefault(Function(r) r.Platform = platform)
+        Dim link As String = ""
+        If release IsNot Nothing AndAlso release.Version > clientVersion Then link = release.Url
+        Return <soap:Envelope xmlns:soap="http://schemas.xmlsoap.org/soap/envelope/">
+                   <soap:Body>
+                       <CheckVersionResponse xmlns="http://www.dorneto.com/">
+                           <CheckVersionResult><%= link %></CheckVersionResult>
+                       </CheckVersionResponse>
+                   </soap:Body>
+               </soap:Envelope>
     End Function
 
     Private Function Login(ByVal username As String, ByVal hash As String) As String
@@ -251,8 +281,8 @@ Public Class SiteServer
                                    </record> %></records>
     End Function
 
-    Private Shared Sub SendXml(ByVal context As HttpListenerContext, ByVal xml As XElement)
-        SendText(context, "application/xml", "<?xml version=""1.0"" encoding=""UTF-8""?>" & xml.ToString())
+    Private Shared Sub SendXml(ByVal context As HttpListenerContext, ByVal xml As XElement, Optional ByVal contentType As String = "application/xml")
+        SendText(context, contentType, "<?xml version=""1.0"" encoding=""UTF-8""?>" & xml.ToString())
     End Sub
 
     Private Shared Sub SendText(ByVal context As HttpListenerContext, ByVal contentType As String, ByVal text As String)
