@@ -625,6 +625,8 @@ Partial Public Class commonClass
     ''' however far the pointer moved.
     ''' </summary>
     Public Shared Sub moveBody(ByVal startYcoordinate As Integer)
+        ' Only a drag scrolls: a mouse moving with no button held leaves the list where it is.
+        If Control.MouseButtons = MouseButtons.None Then Exit Sub
         Dim shiftyAmount As Integer = Math.Abs(Control.MousePosition.Y - startYcoordinate)
         Dim stepper As Integer = 30
         Dim newY As Integer
@@ -658,6 +660,7 @@ Partial Public Class commonClass
     ''' Same stepping and limits as moveBody, applied to threadForm.
     ''' </summary>
     Public Shared Sub moveThreadBody(ByVal startYcoordinate As Integer)
+        If Control.MouseButtons = MouseButtons.None Then Exit Sub
         Dim shiftyAmount As Integer = Math.Abs(Control.MousePosition.Y - startYcoordinate)
         Dim stepper As Integer = 30
         Dim newY As Integer
@@ -683,6 +686,7 @@ Partial Public Class commonClass
     End Sub
 
     Public Shared Sub moveProfileVideoBody(ByVal startYcoordinate As Integer)
+        If Control.MouseButtons = MouseButtons.None Then Exit Sub
         Dim shiftyAmount As Integer = Math.Abs(Control.MousePosition.Y - startYcoordinate)
         Dim stepper As Integer = 30
         Dim newY As Integer
@@ -709,6 +713,7 @@ Partial Public Class commonClass
     End Sub
 
     Public Shared Sub moveBookmarkBody(ByVal startYcoordinate As Integer)
+        If Control.MouseButtons = MouseButtons.None Then Exit Sub
         Dim shiftyAmount As Integer = Math.Abs(Control.MousePosition.Y - startYcoordinate)
         Dim stepper As Integer = 30
         Dim newY As Integer

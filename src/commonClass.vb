@@ -687,6 +687,10 @@ Partial Public Class commonClass
                                     Dim procClient As Process = Process.Start(startinfoClient)
                                     optionsForm.Close()
                                     mainForm.Close()
+                                    ' Closed from inside the options dialog the main form leaves the
+                                    ' message loop running, and closed while it loads it ends in an
+                                    ' error: End ends the program.
+                                    End
                                 Catch ex As Exception
                                     MsgBox("attempt failed", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Downloading Client")
                                 End Try

@@ -87,6 +87,11 @@ Public Class loginForm
 
             mainForm.loginUsername = TextboxUsername.Text.Trim.ToLower
             mainForm.loginPassword = TextBoxPassword.Text
+            'réponse activée, comme au démarrage, quand un mot de passe est enregistré
+            If TextBoxPassword.Text.Trim.Length > 0 Then
+                mainForm.ButtonReply.Enabled = True
+                threadForm.ButtonReply.Enabled = True
+            End If
 
             'message de status
             StatusBarLabel.Text = "sign-in info saved"

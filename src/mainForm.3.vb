@@ -209,10 +209,11 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub mPost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mPost.Click
-        ' The fields are cleared so that a new post does not inherit the title left over from an
-        ' earlier reply.
+        ' The fields and the reply id are cleared so that a new post does not inherit the title or
+        ' the thread left over from an earlier reply.
         postForm.TextBoxTitle.Text = ""
         postForm.TextboxFile.Text = ""
+        postForm.replyID = ""
         postForm.Text = "post a new video"
         postForm.fromMain = True
         postForm.ShowDialog()

@@ -63,6 +63,7 @@ Partial Public Class userProfileForm
         If profileUser.Trim.Length > 0 Then
             postForm.TextBoxTitle.Text = "@" + profileUser
             postForm.TextboxFile.Text = ""
+            postForm.replyID = ""
             postForm.Text = "send video to user"
             postForm.ShowDialog()
         End If
@@ -219,6 +220,7 @@ Partial Public Class userProfileForm
     Private Sub ProfileThumb_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileThumb.DoubleClick
         postForm.TextBoxTitle.Text = "@" + profileUser
         postForm.TextboxFile.Text = ""
+        postForm.replyID = ""
 
         ButtonPlay.Enabled = False
         ButtonReply.Text = "send video"

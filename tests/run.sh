@@ -3,9 +3,9 @@
 # under Mono (and Xvfb when no DISPLAY is given).
 set -euo pipefail
 cd "$(dirname "$0")/.."
-if ! dpkg -s mono-devel libgdiplus xvfb xauth >/dev/null 2>&1; then
+if ! dpkg -s mono-devel libgdiplus xvfb xauth xdotool >/dev/null 2>&1; then
   apt-get update -qq
-  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libgdiplus xvfb xauth >/dev/null
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libgdiplus xvfb xauth xdotool >/dev/null
 fi
 dotnet build tests/symezo.Tests/symezo.Tests.vbproj -clp:NoSummary -v q
 if [ -z "${DISPLAY:-}" ]; then

@@ -20,8 +20,12 @@ Public Class LoginTests
     Public Sub SavedLoginIsReadBackAtTheNextStart()
         Validate("dave", "dave-pass")
         Dim login As loginForm = Global.symezo.My.MyProject.Forms.loginForm
+        Site.LoadedMainForm().ButtonReply.Enabled = False
+        Global.symezo.My.MyProject.Forms.threadForm.ButtonReply.Enabled = False
         login.mUpdate.PerformClick()
         Assert.Equal("sign-in info saved", login.StatusBarLabel.Text)
+        Assert.True(Site.LoadedMainForm().ButtonReply.Enabled)
+        Assert.True(Global.symezo.My.MyProject.Forms.threadForm.ButtonReply.Enabled)
         login.Close()
         Global.symezo.My.MyProject.Forms.mainForm = Nothing
         Dim form As mainForm = Site.LoadedMainForm()

@@ -39,6 +39,32 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub YesToAnUpdateAtTheStartEndsTheProgram()
+        Dim fresh As SiteStub.SiteServer = Site.StartFresh()
+        fresh.Releases(0).Version = New Version("1.0.0.12")
+        Dim proxy As String = CType(Net.WebRequest.DefaultWebProxy, Net.WebProxy).Address.ToString()
+        Site.EnsureStarted()
+        Using settings As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Veltetor Software\valrovik")
+            settings.SetValue("autoCheck", 1)
+            settings.Flush()
+        End Using
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "symezo.exe") & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("http_proxy") = proxy
+        Dim program As Process = Process.Start(start)
+        Try
+            For Each dialog As String In {"Client Update", "Downloading update"}
+                Gestures.Xdo("windowfocus " & Gestures.Xdo("search --sync --name ""^" & dialog & """"))
+                Gestures.Xdo("key Return")
+            Next
+            Assert.True(program.WaitForExit(30000))
+            Assert.Equal(0, program.ExitCode)
+            Assert.Contains("open " & fresh.Releases(0).Url, File.ReadAllLines(Environment.GetEnvironmentVariable("SYMEZO_OPENER_LOG")))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InstalledPackRenamesWhatItNames()
         Dim pack As String = Path.GetTempFileName()
         File.WriteAllText(pack, "<graft><config><name>Deutsch</name><code>de</code><version>2</version></config>" &

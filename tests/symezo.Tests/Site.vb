@@ -66,16 +66,34 @@ Public Module Gestures
     End Sub
 
     ''' <summary>Runs the action, which opens the dialog modally; the dialog is inspected once it
-    ''' shows, then closed. Returns what inspect found, or Nothing when the dialog never showed.</summary>
+    ''' shows and its loop is idle (each time it is shown, as a dialog shown again raises no
+    ''' second Shown), then closed. Returns what inspect found, or Nothing when it never showed.</summary>
     Public Function WhenShown(Of T)(ByVal dialog As Windows.Forms.Form, ByVal action As Action, ByVal inspect As Func(Of T)) As T
         Dim found As T = Nothing
+        Dim inspected As Boolean = False
         Dim handler As EventHandler = Sub(s, e)
+                                          If inspected OrElse Not dialog.Visible Then Return
+                                          inspected = True
                                           found = inspect()
                                           dialog.Close()
                                       End Sub
-        AddHandler dialog.Shown, handler
+        AddHandler Windows.Forms.Application.Idle, handler
         action()
-        RemoveHandler dialog.Shown, handler
+        RemoveHandler Windows.Forms.Application.Idle, handler
         Return found
+    End Function
+
+    ''' <summary>Runs xdotool, the user's mouse and keyboard on the X display, and returns its first
+    ''' line of output; gives up after a minute.</summary>
+    Public Function Xdo(ByVal arguments As String) As String
+        Dim run As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using tool As Process = Process.Start(run)
+            If Not tool.WaitForExit(60000) Then tool.Kill()
+            Dim printed As String = tool.StandardOutput.ReadToEnd().Trim()
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(200)
+            Windows.Forms.Application.DoEvents()
+            Return printed.Split(ControlChars.Lf)(0)
+        End Using
     End Function
 End Module

@@ -79,6 +79,43 @@ Public Class VideoTests
         Assert.Equal("upload failed", Upload("not mine", "", "x"))
     End Sub
 
+    ''' <summary>Uploads through the post form that the action opens, after the title it sets.</summary>
+    Private Function PostFrom(ByVal opener As Action, ByVal title As String) As String
+        Dim post As postForm = forms.postForm
+        Dim video As String = Path.GetTempFileName()
+        Return Gestures.WhenShown(post, opener, Function()
+                                                    post.TextBoxTitle.Text = (post.TextBoxTitle.Text & " " & title).Trim()
+                                                    post.TextboxFile.Text = video
+                                                    post.ButtonUpload.PerformClick()
+                                                    Return post.StatusBarLabel.Text
+                                                End Function)
+    End Function
+
+    <Fact>
+    Public Sub NewPostsAndSentVideosStartThreadsOfTheirOwn()
+        Site.StartFresh()
+        Gestures.DoubleClick(form.Controls.Find("PictureBoxThumb" & Slots.Holding(form, "v026"), True)(0))
+        Assert.Equal("upload complete", PostFrom(Sub() form.mPost.PerformClick(), "post one"))
+        Assert.Equal("post one", form.LabelItem01.Text)
+        Assert.Equal(form.PictureBoxThumb01.Tag, form.LabelUser01.Tag)
+
+        forms.userProfileForm = Nothing
+        Dim profile As userProfileForm = forms.userProfileForm
+        profile.profileUser = "carol"
+        profile.Show()
+        Gestures.DoubleClick(profile.PictureBoxThumb01)
+        Assert.Equal("upload complete", PostFrom(Sub() profile.mReply.PerformClick(), "from the menu"))
+        Gestures.DoubleClick(profile.PictureBoxThumb01)
+        Gestures.DoubleClick(profile.ProfileThumb)
+        Assert.Equal("upload complete", PostFrom(Sub() profile.ButtonReply.PerformClick(), "from the picture"))
+        profile.Close()
+        form.loginUsername = "carol" : form.loginPassword = "carol-pass"
+        form.mTLInbox.PerformClick()
+        Assert.Equal({"@carol from the picture", "@carol from the menu"}, Slots.Shown(form, "LabelItem").Take(2))
+        Assert.Equal(form.PictureBoxThumb01.Tag, form.LabelUser01.Tag)
+        Assert.Equal(form.PictureBoxThumb02.Tag, form.LabelUser02.Tag)
+    End Sub
+
     <Fact>
     Public Sub UploadNamesWhatIsMissing()
         Dim post As postForm = forms.postForm
