@@ -693,7 +693,7 @@ Partial Public Class commonClass
 
         If Control.MousePosition.Y < startYcoordinate Then
             newY = userProfileForm.PanelBody.Location.Y - stepper
-            If newY > threadForm.maxNegHeight Then
+            If newY > userProfileForm.maxNegHeight Then
                 userProfileForm.PanelBody.Location = New Point(0, newY)
             End If
 
@@ -720,7 +720,7 @@ Partial Public Class commonClass
 
         If Control.MousePosition.Y < startYcoordinate Then
             newY = bookmarkForm.PanelBody.Location.Y - stepper
-            If newY > threadForm.maxNegHeight Then
+            If newY > bookmarkForm.maxNegHeight Then
                 bookmarkForm.PanelBody.Location = New Point(0, newY)
             End If
 

@@ -71,15 +71,21 @@ Public Class BrowseTests
         search.Close()
     End Sub
 
-    <Fact>
-    Public Sub BookmarksAreListedAndPaged()
+    ''' <summary>Leaves one bookmark, of the two-video "sunset clip" thread, loaded last.</summary>
+    Private Function BookmarkSunsetClip() As String
         For Each old As String In Directory.GetFiles(form.appBookmarksPath, "*.bml") : File.Delete(old) : Next
         Gestures.DoubleClick(form.Controls.Find("PictureBoxThumb" & Slots.Holding(form, "v032"), True)(0))
         Dim thread As threadForm = forms.threadForm
-        thread.Show()
-        thread.mBookmark.PerformClick()
-        thread.Close()
-        Dim firstFile As String = Path.Combine(form.appBookmarksPath, "v026.bml")
+        Gestures.WhenShown(thread, Sub() form.ButtonThread.PerformClick(), Function()
+                                                                               thread.mBookmark.PerformClick()
+                                                                               Return True
+                                                                           End Function)
+        Return Path.Combine(form.appBookmarksPath, "v026.bml")
+    End Function
+
+    <Fact>
+    Public Sub BookmarksAreListedAndPaged()
+        Dim firstFile As String = BookmarkSunsetClip()
         Dim marks As bookmarkForm = forms.bookmarkForm
         marks.Show()
         Assert.Equal(1, commonClass.GetBookmarks(0))
@@ -97,6 +103,24 @@ Public Class BrowseTests
         marks.mNext.PerformClick()
         Assert.Equal({"sunset clip"}, Slots.Shown(marks, "LabelItem"))
         Assert.False(marks.mNext.Enabled)
+        marks.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProfileAndBookmarkListsScrollPastTheLastThreadsLength()
+        Dim firstFile As String = BookmarkSunsetClip()
+        File.Copy(firstFile, Path.Combine(form.appBookmarksPath, "copy1.bml"))
+        File.Copy(firstFile, Path.Combine(form.appBookmarksPath, "copy2.bml"))
+        Dim profile As userProfileForm = forms.userProfileForm
+        profile.profileUser = "bob"
+        profile.Show()
+        Gestures.DragUp(profile.PanelItem02, 5)
+        Assert.Equal(80 - 150, profile.PanelBody.Top)
+        profile.Close()
+        Dim marks As bookmarkForm = forms.bookmarkForm
+        marks.Show()
+        Gestures.DragUp(marks.PanelItem02, 3)
+        Assert.Equal(-90, marks.PanelBody.Top)
         marks.Close()
     End Sub
 End Class

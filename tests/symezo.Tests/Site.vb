@@ -83,6 +83,16 @@ Public Module Gestures
         Return found
     End Function
 
+    ''' <summary>Drags the list up as the user would: the button pressed on the left edge of the item
+    ''' (its own panel, not a label or picture), then the given number of small moves up.</summary>
+    Public Sub DragUp(ByVal item As Windows.Forms.Control, ByVal moves As Integer)
+        Dim edge As Drawing.Point = item.PointToScreen(New Drawing.Point(1, item.Height \ 2))
+        Xdo("mousemove " & edge.X & " " & edge.Y)
+        Xdo("mousedown 1")
+        For i As Integer = 1 To moves : Xdo("mousemove_relative -- 0 -10") : Next
+        Xdo("mouseup 1")
+    End Sub
+
     ''' <summary>Runs xdotool, the user's mouse and keyboard on the X display, and returns its first
     ''' line of output; gives up after a minute.</summary>
     Public Function Xdo(ByVal arguments As String) As String

@@ -77,16 +77,13 @@ Public Class TimelineTests
 
     <Fact>
     Public Sub ListScrollsOnADragNotOnAHover()
-        ' The left edge of an item is the item's own panel, not one of its labels or pictures.
         Dim edge As Drawing.Point = form.PanelItem02.PointToScreen(New Drawing.Point(1, form.PanelItem02.Height \ 2))
         Gestures.Xdo("mousemove " & edge.X & " " & edge.Y)
         Dim top As Integer = form.PanelBody.Top
         form.startMouseDownCordY = edge.Y + 100
         Gestures.Xdo("mousemove_relative -- 0 -40")
         Assert.Equal(top, form.PanelBody.Top)
-        Gestures.Xdo("mousedown 1")
-        Gestures.Xdo("mousemove_relative -- 0 -40")
-        Gestures.Xdo("mouseup 1")
+        Gestures.DragUp(form.PanelItem02, 1)
         Assert.Equal(top - 30, form.PanelBody.Top)
     End Sub
 
