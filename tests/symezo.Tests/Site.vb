@@ -83,11 +83,18 @@ Public Module Gestures
         Return found
     End Function
 
-    ''' <summary>Drags the list up as the user would: the button pressed on the left edge of the item
-    ''' (its own panel, not a label or picture), then the given number of small moves up.</summary>
-    Public Sub DragUp(ByVal item As Windows.Forms.Control, ByVal moves As Integer)
+    ''' <summary>Moves the pointer to the left edge of a list item (its own panel, not a label or
+    ''' picture) and returns that point on the screen.</summary>
+    Public Function PointAt(ByVal item As Windows.Forms.Control) As Drawing.Point
         Dim edge As Drawing.Point = item.PointToScreen(New Drawing.Point(1, item.Height \ 2))
         Xdo("mousemove " & edge.X & " " & edge.Y)
+        Return edge
+    End Function
+
+    ''' <summary>Drags the list up as the user would: the button pressed on the item's left edge,
+    ''' then the given number of small moves up.</summary>
+    Public Sub DragUp(ByVal item As Windows.Forms.Control, ByVal moves As Integer)
+        PointAt(item)
         Xdo("mousedown 1")
         For i As Integer = 1 To moves : Xdo("mousemove_relative -- 0 -10") : Next
         Xdo("mouseup 1")

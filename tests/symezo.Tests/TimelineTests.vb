@@ -77,8 +77,7 @@ Public Class TimelineTests
 
     <Fact>
     Public Sub ListScrollsOnADragNotOnAHover()
-        Dim edge As Drawing.Point = form.PanelItem02.PointToScreen(New Drawing.Point(1, form.PanelItem02.Height \ 2))
-        Gestures.Xdo("mousemove " & edge.X & " " & edge.Y)
+        Dim edge As Drawing.Point = Gestures.PointAt(form.PanelItem02)
         Dim top As Integer = form.PanelBody.Top
         form.startMouseDownCordY = edge.Y + 100
         Gestures.Xdo("mousemove_relative -- 0 -40")
