@@ -131,7 +131,7 @@ Partial Public Class bookmarkForm
     End Sub
 
     Private Sub mFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mFilter.Click
-        If Not PanelActions.Visible = True Then
+        If Not FilterPanel.Visible = True Then
             FilterPanel.Visible = True
         Else
             FilterPanel.Visible = False

@@ -88,6 +88,8 @@ Public Class BrowseTests
         Dim firstFile As String = BookmarkSunsetClip()
         Dim marks As bookmarkForm = forms.bookmarkForm
         marks.Show()
+        marks.mFilter.PerformClick() : marks.mFilter.PerformClick()
+        Assert.False(marks.FilterPanel.Visible)
         Assert.Equal(1, commonClass.GetBookmarks(0))
         Assert.Equal({"sunset clip"}, Slots.Shown(marks, "LabelItem"))
         Assert.Equal({"bob"}, Slots.Shown(marks, "LabelUser"))
