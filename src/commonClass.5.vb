@@ -62,9 +62,9 @@ Partial Public Class commonClass
 
         End If
 
+        Dim res As System.Net.HttpWebResponse = Nothing
         Try
             Dim req As System.Net.HttpWebRequest
-            Dim res As System.Net.HttpWebResponse
             req = net.WebRequest.Create(url)
 
             ' GetResponse blocks until the server answers; a network failure or an HTTP error
@@ -724,6 +724,8 @@ Partial Public Class commonClass
             mainForm.StatusBarPanel.Visible = True
             mainform.StatusBarLabel.Text = "retrieving feed failed..."
             mainform.Update()
+        Finally
+            If res IsNot Nothing Then res.Close()
         End Try
 
         Return result
