@@ -21,7 +21,7 @@ Partial Public Class commonClass
         Dim totalFOUND As Integer
 
         Dim objRequest As System.Net.HttpWebRequest
-        Dim objResponse As System.Net.HttpWebResponse
+        Dim objResponse As System.Net.HttpWebResponse = Nothing
         Dim sr As Stream
         Dim objDocument As XmlDocument
 
@@ -136,7 +136,7 @@ Partial Public Class commonClass
                 vidSERVER = ""
 
                 nodeFOUND = objNodeList.Item(totalLIST).SelectSingleNode("source-server")
-                If Not nodeFOUND.Equals(Nothing) Then
+                If nodeFOUND IsNot Nothing Then
                     ' Trimmed and lowercased so the comparison with the lowercase server literal
                     ' ignores case and surrounding spaces.
                     vidSERVER = nodeFOUND.InnerText.Trim.ToLower
@@ -703,6 +703,12 @@ Partial Public Class commonClass
             threadForm.StatusBarPanel.Visible = True
             threadForm.StatusBarLabel.Text = "updating thread failed..."
             threadForm.Update()
+
+        Finally
+
+            If objResponse IsNot Nothing Then
+                objResponse.Close()
+            End If
 
         End Try
 
