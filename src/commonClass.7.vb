@@ -61,13 +61,14 @@ Partial Public Class commonClass
 
         ' Everything from the request to the last slot write shares this handler. A failure
         ' partway leaves the slots already filled on screen and returns 0.
+        Dim response As HttpWebResponse = Nothing
         Try
 
             'create http request
             Dim request As HttpWebRequest = HttpWebRequest.Create(searchURL)
             ' Blocks until the server answers. A non-success HTTP status raises a WebException
             ' here, which lands in the Catch below.
-            Dim response As HttpWebResponse = request.GetResponse
+            response = request.GetResponse
             Dim streamIN As Stream = response.GetResponseStream
             Dim xmlDOC As New XmlDocument
             Dim nodeRecord As XmlNodeList
@@ -822,6 +823,10 @@ Partial Public Class commonClass
             response.Close()
 
         Catch ex As Exception
+
+            If response IsNot Nothing Then
+                response.Close()
+            End If
 
             ' This runs for every failure in the Try, whether network, XML, number parsing or
             ' control update, and always shows the same text.
