@@ -57,7 +57,7 @@ Partial Public Class commonClass
                 For Each thread In Threadslist
                     threadCount = threadCount + 1
                     ' Files numbered below offset are counted toward the total but never opened.
-                    If threadCount >= currentThread And threadCount < maxThreads Then continueProcess = True
+                    continueProcess = (threadCount >= currentThread And threadCount < maxThreads)
                     If continueProcess Then
 
                         ' These are re-initialized for each file, so a title, id or private flag
@@ -92,7 +92,7 @@ Partial Public Class commonClass
                                 If bookmarkForm.bookmarkFilter.Length > 0 Then xFilterDetected = True
 
                                 xNode = TheNodes.Item(CurrentNodeCount).SelectSingleNode("title")
-                                If xNode.Equals(Nothing) = False Then
+                                If xNode IsNot Nothing Then
                                     threadTitle = xNode.InnerText
                                 End If
 
@@ -139,31 +139,31 @@ Partial Public Class commonClass
                                     End Try
 
                                     xNode = TheNodes.Item(CurrentNodeCount).SelectSingleNode("username")
-                                    If xNode.Equals(Nothing) = False Then
+                                    If xNode IsNot Nothing Then
                                         threadUsername = xNode.InnerText
                                         bookmarkFilterDetected = bookmarkFilterDetected + 1
                                     End If
 
                                     xNode = TheNodes.Item(CurrentNodeCount).SelectSingleNode("thread-id")
-                                    If xNode.Equals(Nothing) = False Then
+                                    If xNode IsNot Nothing Then
                                         threadId = xNode.InnerText
                                         bookmarkFilterDetected = bookmarkFilterDetected + 1
                                     End If
 
                                     xNode = TheNodes.Item(CurrentNodeCount).SelectSingleNode("url-thumbnail")
-                                    If xNode.Equals(Nothing) = False Then
+                                    If xNode IsNot Nothing Then
                                         threadThumbnail = xNode.InnerText
                                         bookmarkFilterDetected = bookmarkFilterDetected + 1
                                     End If
 
                                     xNode = TheNodes.Item(CurrentNodeCount).SelectSingleNode("created-at")
-                                    If xNode.Equals(Nothing) = False Then
+                                    If xNode IsNot Nothing Then
                                         thredDate = xNode.InnerText
                                         bookmarkFilterDetected = bookmarkFilterDetected + 1
                                     End If
 
                                     xNode = TheNodes.Item(CurrentNodeCount).SelectSingleNode("language")
-                                    If xNode.Equals(Nothing) = False Then
+                                    If xNode IsNot Nothing Then
                                         threadLang = xNode.InnerText
                                         bookmarkFilterDetected = bookmarkFilterDetected + 1
                                     End If

@@ -102,6 +102,7 @@ Public Class BrowseTests
         marks.mRefresh.PerformClick()
         Assert.True(marks.mNext.Enabled)
         Assert.Equal("copy 20", marks.LabelItem01.Text)
+        Assert.Equal(-(19 * 54 + 6), marks.maxNegHeight)
         marks.mNext.PerformClick()
         Assert.Equal({"sunset clip"}, Slots.Shown(marks, "LabelItem"))
         Assert.False(marks.mNext.Enabled)
