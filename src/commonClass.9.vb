@@ -15,8 +15,8 @@ Partial Public Class commonClass
         Dim rowcounter As Integer = 0
         Dim searchURL As String = ""
         ' searchURLuserList must be set and must contain {%USERNAME%}. The trimmed name is
-        ' inserted as is, and this line runs outside the Try.
-        searchURL = searchURLuserList.Replace("{%USERNAME%}", findUser.Trim)
+        ' escaped before it is inserted, and this line runs outside the Try.
+        searchURL = searchURLuserList.Replace("{%USERNAME%}", Uri.EscapeDataString(findUser.Trim))
         ''fire off the search
 
 
@@ -34,9 +34,10 @@ Partial Public Class commonClass
         ' finishes.
         userSearchForm.StatusBarLabel.Text = "clearing results..." : userSearchForm.Update()
 
+        Dim response As HttpWebResponse = Nothing
         Try
             Dim request As HttpWebRequest = HttpWebRequest.Create(searchURL)
-            Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+            response = CType(request.GetResponse(), HttpWebResponse)
 
             ' Get response stream.
             Dim readStream As Stream = response.GetResponseStream()
@@ -76,6 +77,7 @@ Partial Public Class commonClass
                 If Not singleNode.Equals(Nothing) Then
                     username = singleNode.InnerText
                     tmpInt = tmpInt + 1
+                    userCount = userCount + 1
                 End If
 
 
@@ -109,6 +111,7 @@ Partial Public Class commonClass
             userSearchForm.StatusBarPanel.Visible = False
             userSearchForm.StatusBarLabel.Text = "" : userSearchForm.Update()
         Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
 
             userSearchForm.StatusBarPanel.Visible = True
             userSearchForm.StatusBarLabel.Text = "user search failed..." : userSearchForm.Update()
@@ -135,10 +138,11 @@ Partial Public Class commonClass
         userProfileForm.StatusBarLabel.Text = "retrieving user info..." : userProfileForm.Update()
 
 
+        Dim response As HttpWebResponse = Nothing
         Try
 
             Dim request As HttpWebRequest = HttpWebRequest.Create(sURL)
-            Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+            response = CType(request.GetResponse(), HttpWebResponse)
 
             ' Get response stream.
             Dim readStream As Stream = response.GetResponseStream()
@@ -300,6 +304,7 @@ Partial Public Class commonClass
             userProfileForm.StatusBarPanel.Visible = False
             userProfileForm.StatusBarLabel.Text = "" : userProfileForm.Update()
         Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
 
         End Try
 
@@ -333,10 +338,11 @@ Partial Public Class commonClass
         ' template throws to the caller.
         vFILE = urlVID.Replace("{%VIDEOID%}", tmpVID.Trim)
 
+        Dim response As HttpWebResponse = Nothing
         Try
 
             Dim request As HttpWebRequest = HttpWebRequest.Create(vFILE)
-            Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+            response = CType(request.GetResponse(), HttpWebResponse)
 
             ' Get response stream.
             Dim readStream As Stream = response.GetResponseStream()
@@ -380,7 +386,7 @@ Partial Public Class commonClass
                 singleNode = rows.Item(k).SelectSingleNode("source-server")
                 ' The value is trimmed and lower-cased before the comparison, so its case and
                 ' any padding do not matter.
-                If Not singleNode.Equals(Nothing) Then tmpStr = singleNode.InnerText.Trim.ToLower
+                If singleNode IsNot Nothing Then tmpStr = singleNode.InnerText.Trim.ToLower
 
 
                 ' Only the first row counts, and only when its source server equals the fixed
@@ -414,6 +420,7 @@ Partial Public Class commonClass
 
 
         Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
 
         End Try
 
@@ -437,10 +444,11 @@ Partial Public Class commonClass
 
         vFILE = urlVID.Replace("{%VIDEOID%}", tmpVID.Trim)
 
+        Dim response As HttpWebResponse = Nothing
         Try
 
             Dim request As HttpWebRequest = HttpWebRequest.Create(vFILE)
-            Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+            response = CType(request.GetResponse(), HttpWebResponse)
 
             ' Get response stream.
             Dim readStream As Stream = response.GetResponseStream()
@@ -568,6 +576,7 @@ Partial Public Class commonClass
             response.Close()
 
         Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
 
         End Try
 
@@ -609,6 +618,7 @@ Partial Public Class commonClass
             Dim processInfo As ProcessStartInfo = OpenerStartInfo(param)
 
             Dim Process As Process = Process.Start(processInfo)
+            launchURL = True
 
             ' This blocks the calling thread until the launched process exits.
             Process.WaitForExit()
@@ -1044,6 +1054,8 @@ Partial Public Class commonClass
                     fileStream.Close()
                     response.Close()
                 Catch e As Exception
+                    If fileStream IsNot Nothing Then fileStream.Close()
+                    response.Close()
                 End Try
             Catch e As Exception
             End Try
