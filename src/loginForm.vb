@@ -39,6 +39,8 @@ Public Class loginForm
 
         End If
 
+        regKey.Close()
+
     End Sub
 
     Private Sub mainInputPanel_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mainInputPanel.EnabledChanged
@@ -81,6 +83,7 @@ Public Class loginForm
             Dim encryptedtext As String = commonClass.EncodeSES1(commonClass.EncodeSES2(TextBoxPassword.Text))
 
             'enregistrement des paramètres
+            regKey.Close()
             regKey = AppKey.CreateSubKey(subKey)
             regKey.SetValue("username", TextboxUsername.Text.Trim.ToLower)
             regKey.SetValue("password", encryptedtext)
@@ -98,6 +101,8 @@ Public Class loginForm
             StatusBarPanel.Visible = True
 
             StatusTimer.Enabled = True
+
+            regKey.Close()
 
         End If
 
