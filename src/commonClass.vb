@@ -705,6 +705,7 @@ Partial Public Class commonClass
                 Catch ex2 As Exception
                 End Try
             End If
+            regSettings.Close()
         End If
         Return ansStr
     End Function

@@ -90,8 +90,9 @@ Public Class loginForm
 
             mainForm.loginUsername = TextboxUsername.Text.Trim.ToLower
             mainForm.loginPassword = TextBoxPassword.Text
-            'réponse activée, comme au démarrage, quand un mot de passe est enregistré
+            'publication et réponse activées, comme au démarrage, quand un mot de passe est enregistré
             If TextBoxPassword.Text.Trim.Length > 0 Then
+                mainForm.mPost.Enabled = True
                 mainForm.ButtonReply.Enabled = True
                 threadForm.ButtonReply.Enabled = True
             End If

@@ -35,7 +35,7 @@ Partial Public Class mainForm
         StatusBarPanel.Visible = False
         PanelBody.Visible = False
         PictureBoxLogo.Visible = True
-        mPost.Enabled = True
+        mPost.Enabled = False
         ButtonReply.Enabled = False
         threadForm.ButtonReply.Enabled = False
         mPrevious.Enabled = False
@@ -125,7 +125,7 @@ Partial Public Class mainForm
             If timelineValid = 1 Then
                 defaultTimeline = keyValueTimeline.Trim.ToLower
             End If
-            If keyValueTwitter.Trim = 1 Then
+            If keyValueTwitter.Trim = "1" Then
                 alwaysTwitter = True
             Else
                 alwaysTwitter = False
@@ -146,6 +146,7 @@ Partial Public Class mainForm
                 autoCheck = False
             End If
         End If
+        retKey.Close()
         ' The stored name "inbox" selects mTLInbox, which mRefresh_Click sends to GetTimeline as
         ' "private".
         If defaultTimeline.Trim.ToLower = "public" Then mTLPublic_Click(sender, System.EventArgs.Empty)
@@ -480,7 +481,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub mFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mFilter.Click
-        If Not PanelActions.Visible Then
+        If Not FilterPanel.Visible Then
             FilterPanel.Visible = True
         Else
             FilterPanel.Visible = False

@@ -21,10 +21,12 @@ Public Class LoginTests
         Validate("dave", "dave-pass")
         Dim login As loginForm = Global.symezo.My.MyProject.Forms.loginForm
         Site.LoadedMainForm().ButtonReply.Enabled = False
+        Site.LoadedMainForm().mPost.Enabled = False
         Global.symezo.My.MyProject.Forms.threadForm.ButtonReply.Enabled = False
         login.mUpdate.PerformClick()
         Assert.Equal("sign-in info saved", login.StatusBarLabel.Text)
         Assert.True(Site.LoadedMainForm().ButtonReply.Enabled)
+        Assert.True(Site.LoadedMainForm().mPost.Enabled)
         Assert.True(Global.symezo.My.MyProject.Forms.threadForm.ButtonReply.Enabled)
         login.Close()
         Global.symezo.My.MyProject.Forms.mainForm = Nothing

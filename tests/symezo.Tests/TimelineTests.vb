@@ -41,6 +41,10 @@ Public Class TimelineTests
     Public Sub FilterKeepsOnlyMatchingTitles()
         form.TextboxFilter.Text = " CAT "
         form.mFilter.PerformClick()
+        Assert.True(form.FilterPanel.Visible)
+        form.mFilter.PerformClick()
+        Assert.False(form.FilterPanel.Visible)
+        form.mFilter.PerformClick()
         form.ButtonFilterSet.PerformClick()
         form.mRefresh.PerformClick()
         Dim titles As List(Of String) = Slots.Shown(form, "LabelItem")
