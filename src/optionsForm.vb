@@ -116,6 +116,8 @@ Public Class optionsForm
 
         End If
 
+        regSubKey.Close()
+
     End Sub
 
     Private Sub mReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mReturn.Click
@@ -142,6 +144,7 @@ Public Class optionsForm
             ' missing.
             If Not regSubKey Is Nothing Then
 
+                regSubKey.Close()
                 regSubKey = regMainKey.CreateSubKey(regKeyPath)
                 regSubKey.SetValue("timeline", ComboBoxTimeline.Text.Trim.ToLower)
 
@@ -180,6 +183,7 @@ Public Class optionsForm
 
         End If
 
+        If Not regSubKey Is Nothing Then regSubKey.Close()
 
     End Sub
 
