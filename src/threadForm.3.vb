@@ -92,34 +92,39 @@ Partial Public Class threadForm
             ' the blocking step.
             Me.Update()
             mBookmark.Enabled = False
-            ' One file per thread id, so bookmarking the same thread again overwrites its earlier
-            ' .bml file.
-            Dim appFilePath As String = mainForm.appBookmarksPath & "\" & threadID.Trim & ".bml"
-            Dim xmlUserTextWriter As XmlTextWriter = New XmlTextWriter(appFilePath, System.Text.Encoding.UTF8)
-            xmlUserTextWriter.Formatting = Formatting.Indented
-            With xmlUserTextWriter
-                .WriteStartDocument()
-                .WriteStartElement("bookmarks")
-                .WriteStartElement("bookmark")
-                .WriteElementString("title", commonClass.ReString(threadTitle, False))
-                ' The value is lowercased, so a Boolean is written as "true" or "false" rather
-                ' than "True" or "False".
-                .WriteElementString("is-private", threadIsPrivate.ToString.ToLower)
-                .WriteElementString("thread-id", threadID.Trim)
-                .WriteElementString("url-thumbnail", threadThumbURL.Trim)
-                .WriteElementString("username", threadUser)
-                .WriteElementString("created-at", threadDate)
-                .WriteElementString("language", threadLang)
-                ' The first WriteEndElement closes bookmark and the second closes bookmarks. Order
-                ' matters for well-formed XML.
-                .WriteEndElement()
-                .WriteEndElement()
-                .WriteEndDocument()
-                .Flush()
-                ' Close releases the file handle so the bookmark can be read or rewritten later.
-                .Close()
-            End With
-            mBookmark.Enabled = True
+            Dim xmlUserTextWriter As XmlTextWriter = Nothing
+            Try
+                ' One file per thread id, so bookmarking the same thread again overwrites its earlier
+                ' .bml file.
+                Dim appFilePath As String = mainForm.appBookmarksPath & "\" & threadID.Trim & ".bml"
+                xmlUserTextWriter = New XmlTextWriter(appFilePath, System.Text.Encoding.UTF8)
+                xmlUserTextWriter.Formatting = Formatting.Indented
+                With xmlUserTextWriter
+                    .WriteStartDocument()
+                    .WriteStartElement("bookmarks")
+                    .WriteStartElement("bookmark")
+                    .WriteElementString("title", commonClass.ReString(threadTitle, False))
+                    ' The value is lowercased, so a Boolean is written as "true" or "false" rather
+                    ' than "True" or "False".
+                    .WriteElementString("is-private", threadIsPrivate.ToString.ToLower)
+                    .WriteElementString("thread-id", threadID.Trim)
+                    .WriteElementString("url-thumbnail", threadThumbURL.Trim)
+                    .WriteElementString("username", threadUser)
+                    .WriteElementString("created-at", threadDate)
+                    .WriteElementString("language", threadLang)
+                    ' The first WriteEndElement closes bookmark and the second closes bookmarks. Order
+                    ' matters for well-formed XML.
+                    .WriteEndElement()
+                    .WriteEndElement()
+                    .WriteEndDocument()
+                    .Flush()
+                    ' Close releases the file handle so the bookmark can be read or rewritten later.
+                    .Close()
+                End With
+            Finally
+                If xmlUserTextWriter IsNot Nothing Then xmlUserTextWriter.Close()
+                mBookmark.Enabled = True
+            End Try
             StatusBarLabel.Text = ""
             StatusBarPanel.Visible = False
             Me.Update()
