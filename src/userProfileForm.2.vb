@@ -200,7 +200,7 @@ Partial Public Class userProfileForm
     End Sub
 
     Private Sub mFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mFilter.Click
-        If PanelActions.Visible = False Then
+        If FilterPanel.Visible = False Then
             FilterPanel.Visible = True
         Else
             FilterPanel.Visible = False

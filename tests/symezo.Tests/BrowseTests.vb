@@ -31,6 +31,8 @@ Public Class BrowseTests
         Dim profile As userProfileForm = forms.userProfileForm
         profile.profileUser = "carol"
         profile.Show()
+        profile.mFilter.PerformClick() : profile.mFilter.PerformClick()
+        Assert.False(profile.FilterPanel.Visible)
         Assert.Equal("Carol Castro", profile.ProfileName.Text)
         Assert.Equal("Porto", profile.ProfileLocation.Text)
         Assert.Equal("Cats and cameras.", profile.ProfileDescription.Text)
