@@ -617,11 +617,10 @@ Partial Public Class commonClass
             ' The opener is the handler the system has registered for the address or file.
             Dim processInfo As ProcessStartInfo = OpenerStartInfo(param)
 
+            ' The opener is not waited for: it may hand the address to a program that is already
+            ' running and return no process, and a player stays open while the video plays.
             Dim Process As Process = Process.Start(processInfo)
             launchURL = True
-
-            ' This blocks the calling thread until the launched process exits.
-            Process.WaitForExit()
 
         Catch ex As Exception
 

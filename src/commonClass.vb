@@ -65,7 +65,7 @@ Partial Public Class commonClass
                     Dim lenMid As Integer = strMid.Length
                     If lenMid > 0 Then
                         If numStart > 1 Then
-                            Dim tempRight As String = RightStr(strMid, numStart)
+                            Dim tempRight As String = RightStr(strMid, lenMid - numStart + 1)
                             keyStrMid = tempRight.Substring(0, numMid)
                         Else
                             keyStrMid = strMid.Substring(0, numMid)
@@ -671,7 +671,7 @@ Partial Public Class commonClass
         Dim regSettings As RegistryKey
         regSettings = regApolloKey.OpenSubKey(RegistryPath, True)
         If Not (regSettings Is Nothing) Then
-            Dim updateStr As String = regSettings.GetValue("autoCheck").ToString.Trim
+            Dim updateStr As String = regSettings.GetValue("autoCheck", "").ToString.Trim
             If updateStr.Trim.Length > 0 Then
                 Try
                     Dim dornetoServices As com.dorneto.www.Service = Nothing
@@ -718,7 +718,7 @@ Partial Public Class commonClass
         tryStr = ""
         tempStr = ""
         If urlPath.Trim.Length > 0 Then
-            Dim imgFile As String = GetPage(urlPath).Replace("""", "_")
+            Dim imgFile As String = GetFile(GetPage(urlPath)).Replace("""", "_")
             Dim imgPath As String = mainForm.appThumbsPath & "\" & imgFile
             Dim validFile As Boolean = False
             If Not IO.File.Exists(imgPath) Then
@@ -761,10 +761,10 @@ Partial Public Class commonClass
             WebClient.DownloadFile("http://www.dorneto.com/images/_racoonthumb-sq.jpg", mainForm.defaultThumbProfileFile)
         End If
         If urlPath.Trim.Length > 0 Then
-            Dim imgFile As String = GetPage(urlPath).Replace("""", "_")
+            Dim imgFile As String = GetFile(GetPage(urlPath)).Replace("""", "_")
             If (InStr(urlPath.ToLower, "gravatar") > 0) Then
                 'grab additional cache id from gravatar links
-                imgFile = GetPage(urlPath) & ".jpg"
+                imgFile = GetFile(GetPage(urlPath)) & ".jpg"
                 imgFile = imgFile.Replace("avatar.php?gravatar_id=", "")
             End If
             Dim imgPath As String = mainForm.appThumbsPath & "\" & imgFile

@@ -36,6 +36,19 @@ Public Class OptionsTests
         Assert.Equal("http://www.dorneto.com/downloads/winmic-1.0.0.11.cab", service.CheckVersion("winmic", "1.0.0.9"))
         Assert.Equal("", service.CheckVersion("winmic", form.appVersion))
         Assert.Equal("", commonClass.VersionCheck(True))
+        ' Settings without the "autoCheck" value: check now finds nothing to check.
+        Dim options As optionsForm = forms.optionsForm
+        options.Show()
+        options.TabControlMain.SelectedTab = options.TabPageMisc
+        Using settings As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Veltetor Software\valrovik")
+            settings.DeleteValue("autoCheck", False)
+        End Using
+        options.buttonCheckVersion.PerformClick()
+        Assert.Equal("", options.StatusBarLabel.Text)
+        options.Close()
+        Using settings As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Veltetor Software\valrovik")
+            settings.SetValue("autoCheck", 1)
+        End Using
     End Sub
 
     <Fact>

@@ -15,4 +15,9 @@ Public Class StartTests
         Assert.True(form.PictureBoxLogo.Visible)
         Assert.Equal(form.defaultTimeline = "public", form.mTLPublic.Checked)
     End Sub
+
+    <Fact>
+    Public Sub MidStrStartsAtTheGivenPosition()
+        Assert.Equal("cd", commonClass.MidStr("abcdef", 3, 2))
+    End Sub
 End Class

@@ -21,6 +21,16 @@ Public Class TimelineTests
     End Sub
 
     <Fact>
+    Public Sub ThumbnailsAreSavedInTheThumbsFolder()
+        Dim inside As String = form.appThumbsPath & "\escaped.jpg"
+        File.Delete(inside) : File.Delete(form.appPath & "\escaped.jpg")
+        Assert.Equal(inside, commonClass.GetThumbnail("http://v.valrovik.com/thumbs/..\escaped.jpg", "path"))
+        Assert.Equal(inside, commonClass.GetUserProfileThumbnail("http://v.valrovik.com/thumbs/..\escaped.jpg", "path"))
+        Assert.True(File.Exists(inside))
+        Assert.False(File.Exists(form.appPath & "\escaped.jpg"))
+    End Sub
+
+    <Fact>
     Public Sub NextPageStartsWhereTheFirstEnded()
         form.mTLPublic.PerformClick()
         Dim firstPage As List(Of String) = Slots.Shown(form, "LabelItem")

@@ -20,8 +20,22 @@ Public Class VideoTests
         form.ButtonPlay.PerformClick()
         Dim played As String = Path.Combine(form.appCachePath.Replace("\", "/"), "playfile.mp4")
         Assert.Equal("stand-in video v026", File.ReadAllText(played))
-        Assert.Contains("open " & played & " (file, 19 bytes)", File.ReadAllLines(Environment.GetEnvironmentVariable("SYMEZO_OPENER_LOG")))
+        ' The opener is not waited for, so its line is looked for until it shows.
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.ReadAllLines(Environment.GetEnvironmentVariable("SYMEZO_OPENER_LOG")).Contains("open " & played & " (file, 19 bytes)"), 5000))
         Assert.False(commonClass.launchURL("ftp://v.valrovik.com/mp4/v026.mp4"))
+        ' A player that stays open while the video plays does not hold the form.
+        Dim player As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "symezo-player")).FullName
+        File.WriteAllText(Path.Combine(player, "xdg-open"), "#!/bin/sh" & vbLf & "exec sleep 20" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(player, "xdg-open")).WaitForExit()
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", player & ":" & searchPath)
+        Try
+            Dim clock As Stopwatch = Stopwatch.StartNew()
+            Assert.True(commonClass.launchURL(played))
+            Assert.InRange(clock.Elapsed.TotalSeconds, 0, 10)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
     End Sub
 
     <Fact>
