@@ -619,7 +619,7 @@ Partial Public Class commonClass
 
             ' The opener is not waited for: it may hand the address to a program that is already
             ' running and return no process, and a player stays open while the video plays.
-            Dim Process As Process = Process.Start(processInfo)
+            Process.Start(processInfo)
             launchURL = True
 
         Catch ex As Exception
